@@ -314,6 +314,25 @@ Partial Public Class frm_Registro
         End Try
     End Sub
     ''' <summary>
+    ''' This adds the activation to the cloud database, on the connection of token 12259 that
+    ''' RegistrarNube opens too. Like RegistrarNube it discards any exception.
+    ''' </summary>
+    Sub InsertarRegistroNube(numRegistro As String, tipo As String, fechaCaducidad As Date)
+        Try
+            Dim oConexion As New OleDbConnection(StringTable.TraducToken(12259))
+            oConexion.Open()
+            Dim comando As New OleDbCommand("INSERT INTO Registro (clave, nombre, codigo, fecha_caducidad) VALUES (?, ?, ?, ?)", oConexion)
+            comando.Parameters.AddWithValue("@clave", AppSettings.claveRegistro)
+            comando.Parameters.AddWithValue("@nombre", tipo)
+            comando.Parameters.AddWithValue("@codigo", numRegistro)
+            comando.Parameters.AddWithValue("@fecha_caducidad", fechaCaducidad)
+            comando.ExecuteNonQuery()
+            oConexion.Close()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    ''' <summary>
     ''' Only characters at indexes 0, 3, 6 and so on are used. Even steps append the character.
     ''' Odd steps drop med's first character and append the new character followed by med's last
     ''' one. "ABCDEFGHIJ" gives "DAG" before the final Replace. A nombre shorter than four
@@ -448,7 +467,12 @@ Partial Public Class frm_Registro
     End Function
 
     Private Sub cmdCondiciones_Click(sender As Object, e As EventArgs) Handles cmdCondiciones.Click
-
+        Dim documento As String = Path.Combine(Application.StartupPath, "Condiciones.pdf")
+        If File.Exists(documento) Then
+            Dim f As Process = Process.Start(documento)
+        Else
+            Dim t As MsgBoxResult = MsgBox("No se encuentra " & documento, vbInformation, "Condiciones")
+        End If
     End Sub
 
     Private Sub cmdYoutube_Click(sender As Object, e As EventArgs) Handles cmdYoutube.Click

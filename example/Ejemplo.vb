@@ -13,6 +13,6 @@ Module Ejemplo
         AppSettings.funcion = disco & proc
         AppSettings.traer_conexion(AppSettings.conexion)
         Dim registro As New frm_Registro(AppSettings.conexion, disco, proc)
-        Console.WriteLine(registro.ShowDialog())
+        Console.WriteLine(registro.ShowDialog().ToString())
     End Sub
 End Module

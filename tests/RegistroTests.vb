@@ -29,10 +29,9 @@ Public Class RegistroTests
 
     <Fact> Sub SinArgumentosTomaLasRutasYLaConexionDeLaAplicacion()
         Dim actual As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Path.GetTempPath()
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Try
-            Crear("msFileData", "1", Path.Combine(Path.GetRandomFileName(), StringTable.TraducToken(12137) & StringTable.TraducToken(12158)))
-            Environment.CurrentDirectory = Path.GetDirectoryName(Path.GetDirectoryName(carpeta))
+            Crear("msFileData", "1", StringTable.TraducToken(12137) & StringTable.TraducToken(12158))
             AppSettings.conexion.Close()
             registro = New frm_Registro()
             registro.Show()
@@ -89,7 +88,7 @@ Public Class RegistroTests
         Registry.CurrentUser.DeleteSubKeyTree("Software\msFileData.Tests")
     End Sub
 
-    <Fact> Sub UnFalloEnLaNubeNoDeshaceElAlta()
+    <Fact> Sub UnFalloEnLaNubeSeDescarta()
         Crear("msFileData", "1")
         Abrir()
         registro.InsertarRegistroNube("1234-5678-0612-0930-45", "5678", New Date(2027, 6, 30))

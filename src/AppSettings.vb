@@ -43,11 +43,4 @@ Namespace Global.App.Helpers
             Return Global.msFileData.My.Computer.Network.IsAvailable
         End Function
     End Class
-
-    ''' <summary>
-    ''' The EventArgs that cmdRegistrar hands on to cmdCondiciones_Click.
-    ''' </summary>
-    Public Class EventArgsHolder
-        Public Shared LastEventArgs As EventArgs = EventArgs.Empty
-    End Class
 End Namespace

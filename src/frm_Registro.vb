@@ -259,7 +259,7 @@ Partial Public Class frm_Registro
                             RegistrarNube(fecha_caducidad, palabraClave, num_reg_limpio)
                         End If
                         esCliente = True
-                        cmdCondiciones_Click(sender, EventArgsHolder.LastEventArgs)
+                        cmdCondiciones_Click(sender, EventArgs.Empty)
                         ' On a form opened with ShowDialog, setting DialogResult closes it.
                         ' cmd_Salir does the same with Cancel.
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -112,9 +112,9 @@ Partial Public Class frm_Registro
     End Sub
     Private Sub cmdAyuda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAyuda.Click
         If File.Exists(Application.StartupPath & StringTable.TraducToken(10634)) Then
-            Dim f As Process = Process.Start(Application.StartupPath & StringTable.TraducToken(10634))
+            Process.Start(Application.StartupPath & StringTable.TraducToken(10634))
         Else
-            Dim t As MsgBoxResult = MsgBox(StringTable.TraducToken(10693) & Application.StartupPath & StringTable.TraducToken(10800), vbInformation, StringTable.TraducToken(10815))
+            MsgBox(StringTable.TraducToken(10693) & Application.StartupPath & StringTable.TraducToken(10800), vbInformation, StringTable.TraducToken(10815))
         End If
     End Sub
     ''' <summary>
@@ -188,7 +188,7 @@ Partial Public Class frm_Registro
         ' to continue.
         txt5.SelectionStart = txt5.Text.Length
         If txt5.Text.Length = txt5.MaxLength Then
-            Dim t As Boolean = cmdRegistrar.Focus()
+            cmdRegistrar.Focus()
         End If
     End Sub
     Private Sub cmdRegistrar_Click(sender As Object, e As EventArgs) Handles cmdRegistrar.Click
@@ -283,7 +283,7 @@ Partial Public Class frm_Registro
                 Dim Conexion As New ConexionBD.ConexionBD(oConexion, 1, True)
                 Dim consulta As String = StringTable.TraducToken(12657) & AppSettings.disco &
                                 StringTable.TraducToken(12784) & AppSettings.proc &
-                                StringTable.TraducToken(12813) & CInt(AppSettings.id_funcion) &
+                                StringTable.TraducToken(12813) & AppSettings.id_funcion &
                                 StringTable.TraducToken(3331)
                 Dim dr As OleDbDataReader = Conexion.ConsultaBD(consulta)
                 If dr.Read Then
@@ -292,7 +292,7 @@ Partial Public Class frm_Registro
                     If dr.Item(StringTable.TraducToken(12842)) >= 1 Then VT = True
                 End If
                 If VT Then
-                    consulta = StringTable.TraducToken(12867) & CInt(AppSettings.id_funcion) &
+                    consulta = StringTable.TraducToken(12867) & AppSettings.id_funcion &
                                    StringTable.TraducToken(12129) & AppSettings.disco &
                                    StringTable.TraducToken(9698) & AppSettings.proc &
                                    StringTable.TraducToken(9698) & AsunSplit(nombre) &
@@ -305,7 +305,7 @@ Partial Public Class frm_Registro
                                    StringTable.TraducToken(9698) & empresa &
                                    StringTable.TraducToken(13130) & Replace(numRegistro, "'", "''") &
                                    StringTable.TraducToken(13175)
-                    Dim VG As Integer = Conexion.GrabacionBD(consulta)
+                    Conexion.GrabacionBD(consulta)
                 End If
                 oConexion.Close()
             End If
@@ -433,13 +433,13 @@ Partial Public Class frm_Registro
     End Function
     Private Sub cmdSolicitar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSolicitar.Click
         Dim f As New frmSolicitar("")
-        Dim d As DialogResult = f.ShowDialog()
+        f.ShowDialog()
     End Sub
 
 
     Private Sub cmdRecuperacion_Click(sender As Object, e As EventArgs) Handles cmdRecuperacion.Click
         Dim f As New frmRecuperar
-        Dim d As DialogResult = f.ShowDialog
+        f.ShowDialog()
 
     End Sub
 #Region "Funciones/Subs"
@@ -469,14 +469,14 @@ Partial Public Class frm_Registro
     Private Sub cmdCondiciones_Click(sender As Object, e As EventArgs) Handles cmdCondiciones.Click
         Dim documento As String = Path.Combine(Application.StartupPath, "Condiciones.pdf")
         If File.Exists(documento) Then
-            Dim f As Process = Process.Start(documento)
+            Process.Start(documento)
         Else
-            Dim t As MsgBoxResult = MsgBox("No se encuentra " & documento, vbInformation, "Condiciones")
+            MsgBox("No se encuentra " & documento, vbInformation, "Condiciones")
         End If
     End Sub
 
     Private Sub cmdYoutube_Click(sender As Object, e As EventArgs) Handles cmdYoutube.Click
-        Dim oProceso As Process = Diagnostics.Process.Start(StringTable.TraducToken(11203))
+        Process.Start(StringTable.TraducToken(11203))
     End Sub
 
     Private Sub BorrarLicencia()

@@ -124,17 +124,16 @@ Partial Public Class frm_Registro
     Private Sub Fondo(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles frConfirmacion.Paint
 
         Dim _
-             x As Integer = 0, _
-              y As Integer = 0, _
+             y As Integer = 0, _
+              x As Integer = 0, _
               w As Integer = sender.Width, _
               h As Integer = sender.Height
         Dim brush1 As New Drawing2D.LinearGradientBrush( _
-                New Point(y, x), _
-                New Point(y, x + h), _
+                New Point(x, y), _
+                New Point(x, y + h), _
                 Color.White, _
                 frHijo.BackColor)
-        e.Graphics.FillRectangle(brush1, y, x, w, h)
-        x = x + (h + 10)
+        e.Graphics.FillRectangle(brush1, x, y, w, h)
     End Sub
     Private Sub Fuente(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Label9.Paint, Label8.Paint, Label7.Paint, Label4.Paint, Label3.Paint, Label2.Paint, Label12.Paint, Label11.Paint, Label10.Paint, Label1.Paint
         ' A transparent background lets the gradient painted on frConfirmacion show behind

@@ -274,11 +274,10 @@ Partial Public Class frm_Registro
     Sub RegistrarNube(f_caducidad As Date, tipo_registro As String, numRegistro As String)
 
         Try
-            Dim sConexion As String = StringTable.TraducToken(12259)
-            Dim oConexion As New OleDbConnection(sConexion)
+            Dim oConexion As New OleDbConnection(StringTable.TraducToken(12259))
             oConexion.Open()
             If oConexion.State = ConnectionState.Open Then
-                Dim VT As Boolean
+                Dim existe As Boolean
                 Dim Conexion As New ConexionBD.ConexionBD(oConexion, 1, True)
                 Dim consulta As String = StringTable.TraducToken(12657) & AppSettings.disco &
                                 StringTable.TraducToken(12784) & AppSettings.proc &
@@ -286,11 +285,11 @@ Partial Public Class frm_Registro
                                 StringTable.TraducToken(3331)
                 Dim dr As OleDbDataReader = Conexion.ConsultaBD(consulta)
                 If dr.Read Then
-                    ' VT stays False when the query returns no row or a count below 1, and
+                    ' existe stays False when the query returns no row or a count below 1, and
                     ' then nothing is written.
-                    If dr.Item(StringTable.TraducToken(12842)) >= 1 Then VT = True
+                    If dr.Item(StringTable.TraducToken(12842)) >= 1 Then existe = True
                 End If
-                If VT Then
+                If existe Then
                     consulta = StringTable.TraducToken(12867) & AppSettings.id_funcion &
                                    StringTable.TraducToken(12129) & AppSettings.disco &
                                    StringTable.TraducToken(9698) & AppSettings.proc &
@@ -350,8 +349,8 @@ Partial Public Class frm_Registro
                 Else
                     mitad = Mid(med, med.Length, 1)
                 End If
-                Dim gh As String = Mid(med, 2, Len(med) - 1)
-                med = gh & m & mitad
+                Dim resto As String = Mid(med, 2, Len(med) - 1)
+                med = resto & m & mitad
             End If
         Next
         med = Replace(med, StringTable.TraducToken(2286), StringTable.TraducToken(11200), , , vbTextCompare)

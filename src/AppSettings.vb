@@ -27,7 +27,7 @@ Namespace Global.App.Helpers
         ''' The installation ID stored for the product key claveRegistro.
         ''' </summary>
         Public Shared Function LeerClaveCad(claveRegistro As String, disco As String, proc As String, conexion As OleDbConnection) As String
-            Return CStr(New Global.msFileData.Utilidades.Utilidades1(conexion, disco, proc, claveRegistro, "").LeerInstalacion("id_instalacion"))
+            Return CStr(New Global.msFileData.Utilidades.Utilidades(conexion, disco, proc, claveRegistro, "").LeerInstalacion("id_instalacion"))
         End Function
 
         ''' <summary>

@@ -5,7 +5,7 @@ Imports App.Helpers
 Partial Public Class frm_Registro
     Dim Clave1 As String = ""
     Dim ClaveOpt As String = ""
-    Dim obj As Utilidades.Utilidades1
+    Dim obj As Utilidades.Utilidades
 
     Dim esCliente As Boolean = False
     Dim empresa As String = ""
@@ -59,7 +59,7 @@ Partial Public Class frm_Registro
     End Sub
     Public Sub PantallaInicial()
         Clave1 = AppSettings.LeerClaveCad(AppSettings.claveRegistro, AppSettings.disco, AppSettings.proc, AppSettings.conexion)
-        obj = New Utilidades.Utilidades1(AppSettings.conexion, AppSettings.disco, AppSettings.proc, AppSettings.claveRegistro, Application.StartupPath)
+        obj = New Utilidades.Utilidades(AppSettings.conexion, AppSettings.disco, AppSettings.proc, AppSettings.claveRegistro, Application.StartupPath)
         ClaveOpt = obj.ObtenerTipoLic()
         DesactivarRegistro()
         Label4.Text = Label4.Text.Replace(StringTable.TraducToken(10130), Date.Now.ToShortDateString)

@@ -7,7 +7,7 @@ CREATE TABLE Instalacion (
     fecha_caducidad DATETIME
 );
 
--- The stored activations (Utilidades1.RegOk); the cloud database keeps them in a table alike.
+-- The stored activations (Utilidades.RegOk); the cloud database keeps them in a table alike.
 CREATE TABLE Registro (
     clave TEXT NOT NULL,
     nombre TEXT NOT NULL,

@@ -75,7 +75,7 @@ Public Class RegistroTests
 
     <Fact> Sub LosPasosTrasLaLicenciaGuardanLaActivacion()
         Crear("msFileData.Tests", "3")
-        Dim utilidades As New Utilidades.Utilidades1(AppSettings.conexion, carpeta, "", AppSettings.claveRegistro, Application.StartupPath)
+        Dim utilidades As New Utilidades.Utilidades(AppSettings.conexion, carpeta, "", AppSettings.claveRegistro, Application.StartupPath)
         Assert.Equal("3", utilidades.ObtenerTipoLic())
         Assert.True(utilidades.ObtenerEmpeceComo())
         Assert.Equal(New Date(2027, 6, 30), utilidades.ObtenerFechaCaducidad())

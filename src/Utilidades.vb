@@ -6,7 +6,7 @@ Namespace Utilidades
     ''' The installation's licence data: its row of the table Instalacion (by product key), the
     ''' activations stored in Registro, and the registry mark of an activation.
     ''' </summary>
-    Public Class Utilidades1
+    Public Class Utilidades
         Private ReadOnly conexion As OleDbConnection
         Private ReadOnly claveRegistro As String
 
